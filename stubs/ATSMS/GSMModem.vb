@@ -1,6 +1,8 @@
 ' Replacement of the ATSMS GSM modem component, which can't be had: only the members that
 ' SMSDemoApp calls. It talks AT commands to the modem over the port, which it opens as a file,
 ' since Mono's SerialPort can't open a pseudo-terminal; the line settings are kept, not applied.
+' The port is opened twice, for writing and for the reader thread, as Mono's FileStream is not
+' safe to read and write from two threads.
 Namespace Common
     Public Enum EnumParity
         None
@@ -34,6 +36,7 @@ Public Class GSMModem
     Public Property FlowControl As Common.EnumFlowControl
 
     Private line As FileStream
+    Private answers As FileStream
     Private modemName As String
     ' What the modem answered to the command in progress; every reader thread appends here, since
     ' a reader of an earlier connection may still be blocked in a read of the same device.
@@ -61,8 +64,9 @@ Public Class GSMModem
     End Property
 
     Public Sub Connect()
-        Dim opened As New FileStream(Port, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
-        line = opened
+        line = New FileStream(Port, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
+        Dim opened As New FileStream(Port, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
+        answers = opened
         Dim reader As New Thread(Sub() ReadAnswers(opened))
         reader.IsBackground = True
         reader.Start()
@@ -77,6 +81,7 @@ Public Class GSMModem
 
     Public Sub Disconnect()
         line.Close()
+        answers.Close()
         line = Nothing
     End Sub
 
