@@ -95,14 +95,14 @@ Public Class Form1
                 Err.SetError(txtPhoneNo, "Enter Phone No")
                 Exit Sub
             Else
-                Err.Dispose()
+                Err.Clear()
             End If
 
             If txtMessage.Text = "" Then
                 Err.SetError(txtMessage, "Enter Message")
                 Exit Sub
             Else
-                Err.Dispose()
+                Err.Clear()
             End If
 
             Dim dr As DataRow = dtTemp.NewRow
@@ -135,7 +135,7 @@ Public Class Form1
     Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
 
         If Not GridViewPhoneNumbers.SelectedRows.Count = 0 Then
-            GridViewPhoneNumbers.Rows.Remove(GridViewPhoneNumbers.SelectedRows(0))
+            dtTemp.Rows.Remove(CType(GridViewPhoneNumbers.SelectedRows(0).DataBoundItem, DataRowView).Row)
         End If
     End Sub
 

@@ -132,6 +132,43 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub AddMarksAnEmptyFieldUntilItIsFilled()
+        Using form As Form1 = Open()
+            Connect(form)
+            Add(form, "", "Hello")
+            Assert.Equal("Enter Phone No", form.Err.GetError(form.txtPhoneNo))
+            Add(form, "+15550001", "")
+            Assert.Equal("", form.Err.GetError(form.txtPhoneNo))
+            Assert.Equal("Enter Message", form.Err.GetError(form.txtMessage))
+            Assert.False(form.cmbSend.Enabled)
+
+            Add(form, " +15550001 ", "Hello")
+            Assert.Equal("", form.Err.GetError(form.txtMessage))
+            Assert.Equal("+15550001", form.GridViewPhoneNumbers.Rows(0).Cells("PhoneNo").Value)
+            Assert.True(form.cmbSend.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RemovedNumberIsNeitherShownNorSentTo()
+        Using form As Form1 = Open()
+            Connect(form)
+            Add(form, "+15550001", "Hello")
+            Add(form, "+15550002", "Hello")
+            form.GridViewPhoneNumbers.ClearSelection()
+            form.GridViewPhoneNumbers.Rows(0).Selected = True
+            form.cmdRemove.PerformClick()
+            Assert.Equal("+15550002", form.GridViewPhoneNumbers.Rows(0).Cells("PhoneNo").Value)
+            Assert.True(form.GridViewPhoneNumbers.Rows(1).IsNewRow)
+
+            form.cmbSend.PerformClick()
+            WaitFor(Function() StatusOf(form, 0) <> "")
+            Assert.Equal("Message Sent", StatusOf(form, 0))
+            Assert.Equal({"to +15550002: Hello (Demo Version)  Example Vendor www.vendor.example"}, taken)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SendToAllShowsWhetherTheModemTookEachMessage()
         Using form As Form1 = Open()
             Connect(form)
