@@ -110,9 +110,13 @@ Public Class Form1
             ' The number is trimmed so that it matches the key the modem reports back.
             dr.Item("PhoneNo") = Me.txtPhoneNo.Text.Trim
             dr.Item("Message") = Me.txtMessage.Text
-            ' A number already in the list raises a ConstraintException here, which this handler
-            ' does not catch.
-            dtTemp.Rows.Add(dr)
+            ' A number already in the list is marked on its field and not added again.
+            Try
+                dtTemp.Rows.Add(dr)
+            Catch ex As ConstraintException
+                Err.SetError(txtPhoneNo, ex.Message)
+                Exit Sub
+            End Try
             dtTemp.AcceptChanges()
 
             Me.GridViewPhoneNumbers.DataSource = dtTemp
@@ -140,10 +144,10 @@ Public Class Form1
     End Sub
 
     Private Sub oPhoneSmsSend(ByVal e As ATSMS.OutboxSMSSentEventArgs) Handles oPhone.OutboxSMSSent
+        ' Rows.Find returns Nothing for a number with no row, such as one removed since it was queued.
+        If dtTemp.Rows.Find(e.DestinationNumber) Is Nothing Then Exit Sub
         ' An ErrorCode above zero counts as failed; zero or below counts as sent.
         If e.ErrorCode > 0 Then
-            ' DestinationNumber must equal a PhoneNo key exactly, since Rows.Find returns Nothing
-            ' when no row matches.
             dtTemp.Rows.Find(e.DestinationNumber).Item(2) = "Message Not Sent"
         Else
             dtTemp.Rows.Find(e.DestinationNumber).Item(2) = "Message Sent"

@@ -146,6 +146,10 @@ Public Class Form1Tests
             Assert.Equal("", form.Err.GetError(form.txtMessage))
             Assert.Equal("+15550001", form.GridViewPhoneNumbers.Rows(0).Cells("PhoneNo").Value)
             Assert.True(form.cmbSend.Enabled)
+
+            Add(form, "+15550001", "Again")
+            Assert.Contains("+15550001", form.Err.GetError(form.txtPhoneNo))
+            Assert.True(form.GridViewPhoneNumbers.Rows(1).IsNewRow)
         End Using
     End Sub
 
