@@ -34,7 +34,7 @@ Partial Class Form1
         Me.cmdConnect = New System.Windows.Forms.Button
         Me.PicConnection = New System.Windows.Forms.PictureBox
         Me.TabPage2 = New System.Windows.Forms.TabPage
-        Me.cmbSend = New System.Windows.Forms.Button
+        Me.cmdSend = New System.Windows.Forms.Button
         Me.pnlButtons = New System.Windows.Forms.Panel
         Me.cmdRemove = New System.Windows.Forms.Button
         Me.cmdAdd = New System.Windows.Forms.Button
@@ -172,7 +172,7 @@ Partial Class Form1
         '
         'TabPage2
         '
-        Me.TabPage2.Controls.Add(Me.cmbSend)
+        Me.TabPage2.Controls.Add(Me.cmdSend)
         Me.TabPage2.Controls.Add(Me.pnlButtons)
         Me.TabPage2.Controls.Add(Me.GridViewPhoneNumbers)
         Me.TabPage2.Controls.Add(Me.txtMessage)
@@ -187,17 +187,17 @@ Partial Class Form1
         Me.TabPage2.Text = "Messages"
         Me.TabPage2.UseVisualStyleBackColor = True
         '
-        'cmbSend
+        'cmdSend
         '
-        Me.cmbSend.Image = My.Resources.Resources.bullet_go
-        Me.cmbSend.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmbSend.Location = New System.Drawing.Point(617, 292)
-        Me.cmbSend.Name = "cmbSend"
-        Me.cmbSend.Size = New System.Drawing.Size(107, 31)
-        Me.cmbSend.TabIndex = 9
-        Me.cmbSend.Text = "Send To All"
-        Me.cmbSend.UseCompatibleTextRendering = True
-        Me.cmbSend.UseVisualStyleBackColor = True
+        Me.cmdSend.Image = My.Resources.Resources.bullet_go
+        Me.cmdSend.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.cmdSend.Location = New System.Drawing.Point(617, 292)
+        Me.cmdSend.Name = "cmdSend"
+        Me.cmdSend.Size = New System.Drawing.Size(107, 31)
+        Me.cmdSend.TabIndex = 9
+        Me.cmdSend.Text = "Send To All"
+        Me.cmdSend.UseCompatibleTextRendering = True
+        Me.cmdSend.UseVisualStyleBackColor = True
         '
         'pnlButtons
         '
@@ -367,7 +367,7 @@ Partial Class Form1
     Friend WithEvents cmdRemove As System.Windows.Forms.Button
     Friend WithEvents Err As System.Windows.Forms.ErrorProvider
     Friend WithEvents pnlButtons As System.Windows.Forms.Panel
-    Friend WithEvents cmbSend As System.Windows.Forms.Button
+    Friend WithEvents cmdSend As System.Windows.Forms.Button
     Friend WithEvents PhoneNo As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Message As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Status As System.Windows.Forms.DataGridViewTextBoxColumn

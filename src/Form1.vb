@@ -36,7 +36,7 @@ Public Class Form1
         ToolStripStatusLabel1.Text = "Device Disconnected"
 
         pnlButtons.Enabled = False
-        cmbSend.Enabled = False
+        cmdSend.Enabled = False
     End Sub
 
     Private Sub cmdConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConnect.Click
@@ -54,7 +54,7 @@ Public Class Form1
             ToolStripStatusLabel1.Text = "Device Disconnected"
 
             pnlButtons.Enabled = False
-            cmbSend.Enabled = False
+            cmdSend.Enabled = False
 
         Else
             Dim prt As String = txtPortName.Text
@@ -81,7 +81,7 @@ Public Class Form1
 
                 pnlButtons.Enabled = True
                 ' Send stays disabled until the first row is added.
-                cmbSend.Enabled = False
+                cmdSend.Enabled = False
             Catch ex As Exception
                 MsgBox("Error connecting: " & ex.Message)
             End Try
@@ -120,11 +120,11 @@ Public Class Form1
             dtTemp.AcceptChanges()
 
             Me.GridViewPhoneNumbers.DataSource = dtTemp
-            cmbSend.Enabled = True
+            cmdSend.Enabled = True
         End If
     End Sub
 
-    Private Sub cmbSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSend.Click
+    Private Sub cmbSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
         'Send Message
         Dim i As Int32
 

@@ -95,7 +95,7 @@ Public Class Form1Tests
         Assert.Equal("Connect", form.cmdConnect.Text)
         Assert.True(form.txtPortName.Enabled)
         Assert.False(form.pnlButtons.Enabled)
-        Assert.False(form.cmbSend.Enabled)
+        Assert.False(form.cmdSend.Enabled)
     End Sub
 
     <Fact>
@@ -118,7 +118,7 @@ Public Class Form1Tests
             Assert.Equal("Disconnect", form.cmdConnect.Text)
             Assert.False(form.txtPortName.Enabled)
             Assert.True(form.pnlButtons.Enabled)
-            Assert.False(form.cmbSend.Enabled)
+            Assert.False(form.cmdSend.Enabled)
         End Using
     End Sub
 
@@ -140,12 +140,12 @@ Public Class Form1Tests
             Add(form, "+15550001", "")
             Assert.Equal("", form.Err.GetError(form.txtPhoneNo))
             Assert.Equal("Enter Message", form.Err.GetError(form.txtMessage))
-            Assert.False(form.cmbSend.Enabled)
+            Assert.False(form.cmdSend.Enabled)
 
             Add(form, " +15550001 ", "Hello")
             Assert.Equal("", form.Err.GetError(form.txtMessage))
             Assert.Equal("+15550001", form.GridViewPhoneNumbers.Rows(0).Cells("PhoneNo").Value)
-            Assert.True(form.cmbSend.Enabled)
+            Assert.True(form.cmdSend.Enabled)
 
             Add(form, "+15550001", "Again")
             Assert.Contains("+15550001", form.Err.GetError(form.txtPhoneNo))
@@ -165,7 +165,7 @@ Public Class Form1Tests
             Assert.Equal("+15550002", form.GridViewPhoneNumbers.Rows(0).Cells("PhoneNo").Value)
             Assert.True(form.GridViewPhoneNumbers.Rows(1).IsNewRow)
 
-            form.cmbSend.PerformClick()
+            form.cmdSend.PerformClick()
             WaitFor(Function() StatusOf(form, 0) <> "")
             Assert.Equal("Message Sent", StatusOf(form, 0))
             Assert.Equal({"to +15550002: Hello (Demo Version)  Example Vendor www.vendor.example"}, taken)
@@ -178,7 +178,7 @@ Public Class Form1Tests
             Connect(form)
             Add(form, "+15550001", "Hello")
             Add(form, "abc", "Hello") ' the stand-in refuses a number that is not digits
-            form.cmbSend.PerformClick()
+            form.cmdSend.PerformClick()
             WaitFor(Function() StatusOf(form, 1) <> "")
             Assert.Equal("Message Sent", StatusOf(form, 0))
             Assert.Equal("Message Not Sent", StatusOf(form, 1))
