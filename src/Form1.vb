@@ -57,12 +57,11 @@ Public Class Form1
             cmdSend.Enabled = False
 
         Else
-            Dim prt As String = txtPortName.Text
             Try
                 'Close the connection
                 If oPhone.IsConnected Then oPhone.Disconnect()
                 'Set the parameter 
-                oPhone.Port = prt
+                oPhone.Port = txtPortName.Text
                 oPhone.BaudRate = 9600
                 oPhone.DataBits = 8
                 oPhone.Parity = ATSMS.Common.EnumParity.None
